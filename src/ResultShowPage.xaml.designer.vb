@@ -6,7 +6,7 @@ Partial Public NotInheritable Class ResultShowPage
 
     Private _contentLoaded As Boolean
 
-    Public Sub InitializeComponent() Implements Global.Windows.UI.Xaml.Markup.IComponentConnector.InitializeComponent
+    Public Sub InitializeComponent()
         If (_contentLoaded) Then
             Return
         End If

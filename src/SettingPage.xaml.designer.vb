@@ -11,7 +11,7 @@ Partial Public NotInheritable Class SettingPage
 
     Private _contentLoaded As Boolean
 
-    Public Sub InitializeComponent() Implements Global.Windows.UI.Xaml.Markup.IComponentConnector.InitializeComponent
+    Public Sub InitializeComponent()
         If (_contentLoaded) Then
             Return
         End If
