@@ -52,10 +52,9 @@ Public NotInheritable Class ResultShowPage
         Dim enumerator2 As IEnumerator(Of XElement)
         Dim resultList As List(Of DataInfo)
 
-        sf = ApplicationData.Current.LocalFolder
-        ' LOGFOLDER must already exist in local storage, because GetFolderAsync fails instead of
-        ' creating it.
-        logfolder = Await sf.GetFolderAsync("LOGFOLDER")
+        sf = KnownFolders.PicturesLibrary
+        ' InputAnswerPage saves here, and MainPage opens this page only when the folder holds files.
+        logfolder = Await sf.GetFolderAsync("MentalArithmeticXML")
         readFiles = Await logfolder.GetFilesAsync()
 
         resultList = New List(Of DataInfo)
@@ -75,7 +74,7 @@ Public NotInheritable Class ResultShowPage
 
             Dim xdoc As XDocument = XDocument.Parse(text)
 
-            Dim contents = From content In xdoc.Root.Descendants
+            Dim contents = From content In xdoc.Root.Elements
                            Select n = content
 
             enumerator2 = contents.GetEnumerator
@@ -87,12 +86,15 @@ Public NotInheritable Class ResultShowPage
                 Dim di As DataInfo
 
                 di = New DataInfo
-                di.File = rf
                 ' Children match by local name, so any namespace is ignored. Single requires
-                ' exactly one Date, Level and Result child.
-                di.Day = (From p In enumerator2.Current.Elements Where p.Name.LocalName = "Date").Single.Value
-                di.Level = (From p In enumerator2.Current.Elements Where p.Name.LocalName = "Level").Single.Value
-                di.Result = (From p In enumerator2.Current.Elements Where p.Name.LocalName = "Result").Single.Value
+                ' exactly one child of each name.
+                di.年月日 = (From p In enumerator2.Current.Elements Where p.Name.LocalName = "年月日").Single.Value
+                di.桁数 = (From p In enumerator2.Current.Elements Where p.Name.LocalName = "桁数").Single.Value
+                di.速度 = (From p In enumerator2.Current.Elements Where p.Name.LocalName = "速度").Single.Value
+                di.文字サイズ = (From p In enumerator2.Current.Elements Where p.Name.LocalName = "文字サイズ").Single.Value
+                di.背景 = (From p In enumerator2.Current.Elements Where p.Name.LocalName = "背景").Single.Value
+                di.レベル = (From p In enumerator2.Current.Elements Where p.Name.LocalName = "レベル").Single.Value
+                di.スコア = (From p In enumerator2.Current.Elements Where p.Name.LocalName = "スコア").Single.Value
 
                 resultList.Add(di)
             End While
@@ -101,6 +103,7 @@ Public NotInheritable Class ResultShowPage
 
         ' The grid is bound only once, after every file has been read.
         GridView1.DataContext = resultList
+        GridView1_Loaded(GridView1, Nothing)
 
     End Sub
 
