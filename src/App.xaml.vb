@@ -20,6 +20,19 @@ NotInheritable Partial Class App
 	Inherits Application
 
 	''' <summary>
+	''' アプリケーションのエントリ ポイントです。UI スレッドで App を作成します。
+	''' </summary>
+	<Global.System.STAThread>
+	Shared Sub Main()
+		WinRT.ComWrappersSupport.InitializeComWrappers()
+		Windows.UI.Xaml.Application.Start(Sub(p)
+			' Await の後の処理を UI スレッドに戻します
+			System.Threading.SynchronizationContext.SetSynchronizationContext(New Windows.System.DispatcherQueueSynchronizationContext(Windows.System.DispatcherQueue.GetForCurrentThread()))
+			Dim app As New App()
+		End Sub)
+	End Sub
+
+	''' <summary>
 	''' アプリケーションがエンド ユーザーによって通常どおり起動されたときに呼び出されます。
 	''' </summary>
 	''' <param name="e">起動の要求およびプロセスに関する情報。</param>
