@@ -1,4 +1,4 @@
-Partial Public NotInheritable Class App
+Partial NotInheritable Class App
     Implements Global.Windows.UI.Xaml.Markup.IXamlMetadataProvider
 
     Public Function GetXamlType(ByVal type As Global.System.Type) As Global.Windows.UI.Xaml.Markup.IXamlType Implements Global.Windows.UI.Xaml.Markup.IXamlMetadataProvider.GetXamlType
