@@ -71,6 +71,8 @@ Public NotInheritable Class ResultShowPage
 
             sr = New StreamReader(ms.AsStream)
             Dim text As String = sr.ReadToEnd()
+            sr.Dispose()
+            ms.Dispose()
 
             Dim xdoc As XDocument = XDocument.Parse(text)
 
