@@ -25,9 +25,7 @@ Public NotInheritable Class ResultShowPage
     ''' 2. With no files nothing is selected.
     ''' </summary>
     Private Sub GridView1_Loaded(sender As Object, e As Object)
-        Dim index As Integer = 0
-
-        index = readFiles.Count - 1
+        Dim index As Integer = readFiles.Count - 1
 
         If index < 0 Then
             Return
@@ -40,9 +38,6 @@ Public NotInheritable Class ResultShowPage
 
     Protected Overrides Async Sub OnNavigatedTo(e As Navigation.NavigationEventArgs)
 
-        Dim file As StorageFile
-        Dim infoList As List(Of DataInfo)
-        Dim filename As String
         Dim sf As StorageFolder
         Dim ms As IRandomAccessStream
         Dim logfolder As StorageFolder
@@ -76,10 +71,7 @@ Public NotInheritable Class ResultShowPage
 
             Dim xdoc As XDocument = XDocument.Parse(text)
 
-            Dim contents = From content In xdoc.Root.Elements
-                           Select n = content
-
-            enumerator2 = contents.GetEnumerator
+            enumerator2 = xdoc.Root.Elements.GetEnumerator
 
             While enumerator2.MoveNext
 
