@@ -64,9 +64,8 @@ Public NotInheritable Class InputAnswerPage
         '保存先のフォルダーはユーザーのライブラリに存在する<ピクチャ>フォルダー（管理者ユーザーではC:\Users\user\Picturs）
         Dim myFolder As StorageFolder = KnownFolders.PicturesLibrary
         'フォルダー作成(同名フォルダーがある場合は実行しない)
-        Dim folder As StorageFolder = Await myFolder.CreateFolderAsync("MentalArithmeticXML", CreationCollisionOption.OpenIfExists)
+        Dim xmlFolder As StorageFolder = Await myFolder.CreateFolderAsync("MentalArithmeticXML", CreationCollisionOption.OpenIfExists)
 
-        Dim xmlFolder As StorageFolder = folder
         Dim xmlFile As StorageFile
 
         '結果−−－
@@ -117,10 +116,9 @@ Public NotInheritable Class InputAnswerPage
             .Add(xml_Jyouhou)
         End With
 
-        Dim xml_target As XElement = xml_Kekka
         ' XElement.ToString writes no XML declaration, so the saved file is the bare 結果 element
         ' with indentation.
-        Dim xml As String = XElement.Parse(xml_target.ToString).ToString
+        Dim xml As String = xml_Kekka.ToString
 
         'フォルダーに対してファイル作成
         xmlFile = Await xmlFolder.CreateFileAsync(filename, CreationCollisionOption.ReplaceExisting)

@@ -92,15 +92,14 @@ Public NotInheritable Class MainPage
 		Dim Root As StorageFolder = KnownFolders.PicturesLibrary
 		' OpenIfExists creates the folder on first use, so GetFilesAsync does not fail on a
 		' missing folder.
-		Dim imgFolder As StorageFolder = Await Root.CreateFolderAsync("MentalArithmeticXML", CreationCollisionOption.OpenIfExists)
+		Dim xmlFolder As StorageFolder = Await Root.CreateFolderAsync("MentalArithmeticXML", CreationCollisionOption.OpenIfExists)
 
-		Dim imgFiles As IReadOnlyList(Of StorageFile) = Await imgFolder.GetFilesAsync
-		Dim myPicturesLibrary As IReadOnlyList(Of StorageFile) = imgFiles
+		Dim xmlFiles As IReadOnlyList(Of StorageFile) = Await xmlFolder.GetFilesAsync
 
 		Me.TitleTextBlock.Text = "動体視力暗算"
 
 		' Any file in the folder counts as saved data.
-		If myPicturesLibrary.Count > 0 Then
+		If xmlFiles.Count > 0 Then
 			Me.backButton.Visibility = Visibility.Visible
 			' buttonのenable設定
 			Me.playButton.IsEnabled = False
