@@ -8,7 +8,6 @@ Imports Windows.UI.Xaml.Navigation
 Imports Windows.UI.Xaml.Media.Imaging
 Imports System
 Imports Microsoft.VisualBasic.Constants
-Imports WinRTXamlToolkit.Controls.Extensions
 Partial Public NotInheritable Class goPage
     Inherits Windows.UI.Xaml.Controls.Page
     Dim Rnd As System.Random
